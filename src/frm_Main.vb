@@ -109,7 +109,7 @@ Public Class frm_Main
 
 
         rtb_script.AppendText(suppy)
-        rtb_script.AppendText(vbCr)
+        rtb_script.AppendText(vbCrLf)
         txt_run.Text = Save_out
     End Sub
 
@@ -123,7 +123,7 @@ Public Class frm_Main
         rtb_script.Focus()
         ' This only selects the text; the user copies it. Focus comes first so the selection is
         ' visible.
-        rtb_script.SelectAll()
+        rtb_script.Select(0, rtb_script.TextLength)
     End Sub
 
     Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs)
@@ -151,7 +151,7 @@ Public Class frm_Main
         If ckb_ext.Checked = True Then
             For Each Val1 In ListBox1.Items
                 rtb_script.AppendText(Val1)
-                rtb_script.AppendText(vbCr)
+                rtb_script.AppendText(vbCrLf)
             Next
 
         Else
@@ -159,7 +159,7 @@ Public Class frm_Main
             Dim Val2 As String
             For Each Val2 In ListBox3.Items
                 rtb_script.AppendText(Val2)
-                rtb_script.AppendText(vbCr)
+                rtb_script.AppendText(vbCrLf)
             Next
         End If
 
@@ -357,7 +357,7 @@ Public Class frm_Main
 
 
             rtb_script.AppendText(suppy)
-            rtb_script.AppendText(vbCr)
+            rtb_script.AppendText(vbCrLf)
             ' This is overwritten on every pass, so it ends with the backup command for the first
             ' listed item.
             txt_run.Text = Save_out
