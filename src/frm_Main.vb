@@ -146,9 +146,9 @@ Public Class frm_Main
     Private Sub btn_filetotxt_Click(sender As Object, e As EventArgs) Handles btn_filetotxt.Click
         Dim Val1 As String
         rtb_script.Clear()
-        ' Checked lists full paths from ListBox1; unchecked lists ListBox3 names, where every part
+        ' Unchecked lists full paths from ListBox1; checked lists ListBox3 names, where every part
         ' of one clip shows the same name.
-        If ckb_ext.Checked = True Then
+        If ckb_ext.Checked = False Then
             For Each Val1 In ListBox1.Items
                 rtb_script.AppendText(Val1)
                 rtb_script.AppendText(vbCrLf)
