@@ -87,7 +87,7 @@ Public Class frm_Main
             Save_all = (Save_ListBox1.Substring(0, Save_ListBox1.Length - 5) + "all.mts")
 
             ' Backup command for the base file, shown in txt_run rather than the script.
-            Save_out = "copy " + Save_1 + " " + Save_1 + ".bak /y"
+            Save_out = "copy """ + Save_1 + """ """ + Save_1 + ".bak"" /y"
 
 
         End If
@@ -98,14 +98,14 @@ Public Class frm_Main
         suppy = "copy /b "
         ' Digit N joins N+1 files in order, base first, because copy /b concatenates its "+" list
         ' in the order given.
-        If tex8ch = "1" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + " " + Save_all
-        If tex8ch = "2" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + " " + Save_all
-        If tex8ch = "3" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + " " + Save_all
-        If tex8ch = "4" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + "+ " + Save_5 + " " + Save_all
-        If tex8ch = "5" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + "+ " + Save_5 + "+ " + Save_6 + " " + Save_all
-        If tex8ch = "6" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + "+ " + Save_5 + "+ " + Save_6 + "+ " + Save_7 + " " + Save_all
-        If tex8ch = "7" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + "+ " + Save_5 + "+ " + Save_6 + "+ " + Save_7 + "+ " + Save_8 + " " + Save_all
-        If tex8ch = "8" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + "+ " + Save_5 + "+ " + Save_6 + "+ " + Save_7 + "+ " + Save_8 + "+ " + Save_9 + " " + Save_all
+        If tex8ch = "1" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """ """ + Save_all + """"
+        If tex8ch = "2" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """ """ + Save_all + """"
+        If tex8ch = "3" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """ """ + Save_all + """"
+        If tex8ch = "4" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """ """ + Save_all + """"
+        If tex8ch = "5" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """ """ + Save_all + """"
+        If tex8ch = "6" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """ """ + Save_all + """"
+        If tex8ch = "7" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """ """ + Save_all + """"
+        If tex8ch = "8" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """+ """ + Save_9 + """ """ + Save_all + """"
 
 
         rtb_script.AppendText(suppy)
@@ -343,17 +343,17 @@ Public Class frm_Main
 
             Save_all = (Save_ListBox1.Substring(0, Save_ListBox1.Length - 5) + "all.mts")
 
-            Save_out = "copy " + Save_1 + " " + Save_1 + ".bak /y"
+            Save_out = "copy """ + Save_1 + """ """ + Save_1 + ".bak"" /y"
 
             suppy = "copy /b "
-            If tex8ch = "1" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + " " + Save_all
-            If tex8ch = "2" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + " " + Save_all
-            If tex8ch = "3" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + " " + Save_all
-            If tex8ch = "4" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + "+ " + Save_5 + " " + Save_all
-            If tex8ch = "5" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + "+ " + Save_5 + "+ " + Save_6 + " " + Save_all
-            If tex8ch = "6" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + "+ " + Save_5 + "+ " + Save_6 + "+ " + Save_7 + " " + Save_all
-            If tex8ch = "7" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + "+ " + Save_5 + "+ " + Save_6 + "+ " + Save_7 + "+ " + Save_8 + " " + Save_all
-            If tex8ch = "8" Then suppy = "copy /b " + Save_1 + "+" + Save_2 + "+" + Save_3 + "+" + Save_4 + "+ " + Save_5 + "+ " + Save_6 + "+ " + Save_7 + "+ " + Save_8 + "+ " + Save_9 + " " + Save_all
+            If tex8ch = "1" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """ """ + Save_all + """"
+            If tex8ch = "2" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """ """ + Save_all + """"
+            If tex8ch = "3" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """ """ + Save_all + """"
+            If tex8ch = "4" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """ """ + Save_all + """"
+            If tex8ch = "5" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """ """ + Save_all + """"
+            If tex8ch = "6" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """ """ + Save_all + """"
+            If tex8ch = "7" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """ """ + Save_all + """"
+            If tex8ch = "8" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """+ """ + Save_9 + """ """ + Save_all + """"
 
 
             rtb_script.AppendText(suppy)

@@ -1,11 +1,12 @@
 ''' <summary>
-''' Drives frm_Main as a user would: path.txt next to the running host names a temporary folder of
-''' empty clip files, the form is shown so that its Load runs, and the buttons are clicked.
+''' Drives frm_Main as a user would: path.txt next to the running host names a temporary folder
+''' (its name holds a space) of empty clip files, the form is shown so that its Load runs, and the
+''' buttons are clicked.
 ''' </summary>
 Public Class FormTests
     Implements IDisposable
 
-    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & " clips")
     Private ReadOnly pathFile As String = Path.Combine(Application.StartupPath, "path.txt")
     Private form As frm_Main
 
@@ -43,13 +44,13 @@ Public Class FormTests
 
     Private ReadOnly Property LineA As String
         Get
-            Return "copy /b " & Full("a.mts") & "+" & Full("a.mts1") & "+" & Full("a.mts2") & " " & Full("aall.mts")
+            Return "copy /b """ & Full("a.mts") & """+""" & Full("a.mts1") & """+""" & Full("a.mts2") & """ """ & Full("aall.mts") & """"
         End Get
     End Property
 
     Private ReadOnly Property LineB As String
         Get
-            Return "copy /b " & Full("b.mts") & "+" & Full("b.mts1") & " " & Full("ball.mts")
+            Return "copy /b """ & Full("b.mts") & """+""" & Full("b.mts1") & """ """ & Full("ball.mts") & """"
         End Get
     End Property
 
@@ -82,7 +83,7 @@ Public Class FormTests
         form.btn_load2.PerformClick()
         form.ListBox1.SelectedItem = Full("a.mts2")
         Assert.Equal({LineA}, ScriptLines())
-        Assert.Equal("copy " & Full("a.mts") & " " & Full("a.mts") & ".bak /y", form.txt_run.Text)
+        Assert.Equal("copy """ & Full("a.mts") & """ """ & Full("a.mts") & ".bak"" /y", form.txt_run.Text)
         form.rtb_script.Clear()
         form.btn_loadscript.PerformClick()
         Assert.Equal({LineA}, ScriptLines())
@@ -131,7 +132,7 @@ Public Class FormTests
         Assert.Equal({Full("c.mts8")}, Items(form.ListBox1))
         form.ListBox1.SelectedIndex = 0
         Dim parts = {"c.mts", "c.mts1", "c.mts2", "c.mts3", "c.mts4", "c.mts5", "c.mts6", "c.mts7", "c.mts8"}.Select(AddressOf Full)
-        Assert.Equal("copy /b " & String.Join("+", parts) & " " & Full("call.mts"), ScriptLines()(0).Replace("+ ", "+"))
+        Assert.Equal("copy /b """ & String.Join("""+""", parts) & """ """ & Full("call.mts") & """", ScriptLines()(0).Replace("+ ", "+"))
     End Sub
 
     <Fact>
