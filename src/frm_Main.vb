@@ -141,6 +141,7 @@ Public Class frm_Main
         pi.FileName = "cmd.exe"
         p.StartInfo = pi
         p.Start()
+        p.Dispose()
     End Sub
 
     Private Sub btn_filetotxt_Click(sender As Object, e As EventArgs) Handles btn_filetotxt.Click
