@@ -45,7 +45,7 @@ Public Class frm_Main
         Next
     End Sub
     Private Sub btn_loadscript_Click(sender As Object, e As EventArgs) Handles btn_loadscript.Click
-        Dim suppy As String = ""
+        Dim scriptLine As String = ""
         rtb_script.Clear()
         Dim Save_ListBox1 As String = ""
         Dim Save_1 As String = ""
@@ -61,14 +61,14 @@ Public Class frm_Main
         Dim Save_out As String = ""
 
 
-        Dim tex8ch As Char
+        Dim lastChar As Char
 
         If ListBox1.SelectedItems.Count > 0 Then
 
             Save_ListBox1 = ListBox1.GetItemText(ListBox1.SelectedItem)
             ' The trailing digit N marks the highest part. Only one character is read, so part
             ' numbers above 9 are not told apart.
-            tex8ch = Save_ListBox1.Chars(Save_ListBox1.Length - 1)
+            lastChar = Save_ListBox1.Chars(Save_ListBox1.Length - 1)
 
             ' Stripping the digit gives the base file. Appending 1..8 gives each part: clip.mts3
             ' gives clip.mts, clip.mts1, clip.mts2, clip.mts3.
@@ -95,20 +95,20 @@ Public Class frm_Main
 
         ' If nothing is selected, or the last character is not 1–8 (for example the base
         ' clip.mts), no branch matches and only "copy /b " is written.
-        suppy = "copy /b "
+        scriptLine = "copy /b "
         ' Digit N joins N+1 files in order, base first, because copy /b concatenates its "+" list
         ' in the order given.
-        If tex8ch = "1" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """ """ + Save_all + """"
-        If tex8ch = "2" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """ """ + Save_all + """"
-        If tex8ch = "3" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """ """ + Save_all + """"
-        If tex8ch = "4" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """ """ + Save_all + """"
-        If tex8ch = "5" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """ """ + Save_all + """"
-        If tex8ch = "6" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """ """ + Save_all + """"
-        If tex8ch = "7" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """ """ + Save_all + """"
-        If tex8ch = "8" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """+ """ + Save_9 + """ """ + Save_all + """"
+        If lastChar = "1" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """ """ + Save_all + """"
+        If lastChar = "2" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """ """ + Save_all + """"
+        If lastChar = "3" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """ """ + Save_all + """"
+        If lastChar = "4" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """ """ + Save_all + """"
+        If lastChar = "5" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """ """ + Save_all + """"
+        If lastChar = "6" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """ """ + Save_all + """"
+        If lastChar = "7" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """ """ + Save_all + """"
+        If lastChar = "8" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """+ """ + Save_9 + """ """ + Save_all + """"
 
 
-        rtb_script.AppendText(suppy)
+        rtb_script.AppendText(scriptLine)
         rtb_script.AppendText(vbCrLf)
         txt_run.Text = Save_out
     End Sub
@@ -196,7 +196,7 @@ Public Class frm_Main
         If ListBox1.SelectedItems.Count > 0 Then
 
             Save_ListBox1 = ListBox1.GetItemText(ListBox1.SelectedItem)
-            Dim tex8ch = Save_ListBox1.Chars(Save_ListBox1.Length - 1)
+            Dim lastChar = Save_ListBox1.Chars(Save_ListBox1.Length - 1)
 
             Save_1 = Save_ListBox1.Substring(0, Save_ListBox1.Length - 1)
             Save_2 = (Save_ListBox1.Substring(0, Save_ListBox1.Length - 1) + "1")
@@ -216,10 +216,10 @@ Public Class frm_Main
         ' pass drops base files, whose name ends in "s".
         For i As Integer = ListBox1.Items.Count - 1 To 0 Step -1
             Save_ListBox1 = ListBox1.GetItemText(ListBox1.Items(i))
-            Dim tex8ch = Save_ListBox1.Chars(Save_ListBox1.Length - 1)
-            TextBox1.Text = tex8ch
+            Dim lastChar = Save_ListBox1.Chars(Save_ListBox1.Length - 1)
+            TextBox1.Text = lastChar
 
-            If tex8ch = "s" Then
+            If lastChar = "s" Then
                 ListBox1.Items.RemoveAt(i)
 
 
@@ -232,13 +232,13 @@ Public Class frm_Main
         For i As Integer = ListBox1.Items.Count - 1 To 0 Step -1
 
             Save_ListBox1 = ListBox1.GetItemText(ListBox1.Items(i))
-            Dim tex8ch = Save_ListBox1.Chars(Save_ListBox1.Length - 1)
+            Dim lastChar = Save_ListBox1.Chars(Save_ListBox1.Length - 1)
 
             Save_1 = ListBox1.GetItemText(ListBox1.Items(i))
 
             Save_1 = Save_1.Substring(0, Save_1.Length - 1)
 
-            If tex8ch = "8" Then
+            If lastChar = "8" Then
                 ListBox2.Items.Add(Save_1 + "7")
                 ListBox2.Items.Add(Save_1 + "6")
                 ListBox2.Items.Add(Save_1 + "5")
@@ -248,7 +248,7 @@ Public Class frm_Main
                 ListBox2.Items.Add(Save_1 + "1")
 
             End If
-            If tex8ch = "7" Then
+            If lastChar = "7" Then
                 ListBox2.Items.Add(Save_1 + "6")
                 ListBox2.Items.Add(Save_1 + "5")
                 ListBox2.Items.Add(Save_1 + "4")
@@ -257,7 +257,7 @@ Public Class frm_Main
                 ListBox2.Items.Add(Save_1 + "1")
             End If
 
-            If tex8ch = "6" Then
+            If lastChar = "6" Then
                 ListBox2.Items.Add(Save_1 + "5")
                 ListBox2.Items.Add(Save_1 + "4")
                 ListBox2.Items.Add(Save_1 + "3")
@@ -266,25 +266,25 @@ Public Class frm_Main
             End If
 
 
-            If tex8ch = "5" Then
+            If lastChar = "5" Then
                 ListBox2.Items.Add(Save_1 + "4")
                 ListBox2.Items.Add(Save_1 + "3")
                 ListBox2.Items.Add(Save_1 + "2")
                 ListBox2.Items.Add(Save_1 + "1")
             End If
 
-            If tex8ch = "4" Then
+            If lastChar = "4" Then
                 ListBox2.Items.Add(Save_1 + "3")
                 ListBox2.Items.Add(Save_1 + "2")
                 ListBox2.Items.Add(Save_1 + "1")
             End If
 
-            If tex8ch = "3" Then
+            If lastChar = "3" Then
                 ListBox2.Items.Add(Save_1 + "2")
                 ListBox2.Items.Add(Save_1 + "1")
 
             End If
-            If tex8ch = "2" Then
+            If lastChar = "2" Then
                 ListBox2.Items.Add(Save_1 + "1")
             End If
         Next
@@ -305,7 +305,7 @@ Public Class frm_Main
     End Sub
 
     Private Sub btn_loadallscript_Click(sender As Object, e As EventArgs) Handles btn_loadallscript.Click
-        Dim suppy As String = ""
+        Dim scriptLine As String = ""
         rtb_script.Clear()
         Dim Save_ListBox1 As String = ""
         Dim Save_1 As String = ""
@@ -321,7 +321,7 @@ Public Class frm_Main
         Dim Save_out As String = ""
 
 
-        Dim tex8ch As Char
+        Dim lastChar As Char
 
 
         ' One script line per ListBox1 item, written from last item to first. It is meant to run
@@ -330,7 +330,7 @@ Public Class frm_Main
 
 
             Save_ListBox1 = ListBox1.GetItemText(ListBox1.Items(i))
-            tex8ch = Save_ListBox1.Chars(Save_ListBox1.Length - 1)
+            lastChar = Save_ListBox1.Chars(Save_ListBox1.Length - 1)
 
             Save_1 = Save_ListBox1.Substring(0, Save_ListBox1.Length - 1)
             Save_2 = (Save_ListBox1.Substring(0, Save_ListBox1.Length - 1) + "1")
@@ -346,18 +346,18 @@ Public Class frm_Main
 
             Save_out = "copy """ + Save_1 + """ """ + Save_1 + ".bak"" /y"
 
-            suppy = "copy /b "
-            If tex8ch = "1" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """ """ + Save_all + """"
-            If tex8ch = "2" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """ """ + Save_all + """"
-            If tex8ch = "3" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """ """ + Save_all + """"
-            If tex8ch = "4" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """ """ + Save_all + """"
-            If tex8ch = "5" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """ """ + Save_all + """"
-            If tex8ch = "6" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """ """ + Save_all + """"
-            If tex8ch = "7" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """ """ + Save_all + """"
-            If tex8ch = "8" Then suppy = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """+ """ + Save_9 + """ """ + Save_all + """"
+            scriptLine = "copy /b "
+            If lastChar = "1" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """ """ + Save_all + """"
+            If lastChar = "2" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """ """ + Save_all + """"
+            If lastChar = "3" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """ """ + Save_all + """"
+            If lastChar = "4" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """ """ + Save_all + """"
+            If lastChar = "5" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """ """ + Save_all + """"
+            If lastChar = "6" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """ """ + Save_all + """"
+            If lastChar = "7" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """ """ + Save_all + """"
+            If lastChar = "8" Then scriptLine = "copy /b """ + Save_1 + """+""" + Save_2 + """+""" + Save_3 + """+""" + Save_4 + """+ """ + Save_5 + """+ """ + Save_6 + """+ """ + Save_7 + """+ """ + Save_8 + """+ """ + Save_9 + """ """ + Save_all + """"
 
 
-            rtb_script.AppendText(suppy)
+            rtb_script.AppendText(scriptLine)
             rtb_script.AppendText(vbCrLf)
             ' This is overwritten on every pass, so it ends with the backup command for the first
             ' listed item.
