@@ -33,11 +33,9 @@ Public Class frm_Main
         ListBox1.Items.Clear()
         ListBox3.Items.Clear()
 
-        Dim fileNamesMP3 As String() = IO.Directory.GetFiles(txt_loadpath.Text, cbo_file.Text)
-
         Dim fileNames As String() = IO.Directory.GetFiles(txt_loadpath.Text, cbo_file.Text)
 
-        For Each fileName As String In fileNamesMP3
+        For Each fileName As String In fileNames
             ListBox1.Items.Add(fileName)
             Dim fname As String
             fname = Path.GetFileNameWithoutExtension(fileName)
@@ -170,11 +168,10 @@ Public Class frm_Main
         ListBox1.Items.Clear()
         ListBox3.Items.Clear()
 
-        Dim fileNamesMP3 As String() = IO.Directory.GetFiles(txt_loadpath.Text, cbo_file.Text)
         Dim fileNames As String() = IO.Directory.GetFiles(txt_loadpath.Text, cbo_file.Text)
 
 
-        For Each fileName As String In fileNamesMP3
+        For Each fileName As String In fileNames
             ListBox1.Items.Add(fileName)
             Dim fname As String
             fname = Path.GetFileNameWithoutExtension(fileName)
